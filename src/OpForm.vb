@@ -1,0 +1,53 @@
+''' <summary>
+''' The edit dialog of the main window. Its caption names what is edited: "Remarks", "X mini",
+''' "X max", "Y mini", "Y max", "Title" (a header cell of row 0) or "Data" (a logged value).
+''' OK carries the text back to the main window; closing it otherwise changes nothing.
+''' </summary>
+Public Class OpForm
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim NewText As String = TextBox1.Text
+        Dim Area As DataVisualization.Charting.ChartArea = MainForm.Chart1.ChartAreas("ChartArea1")
+        Dim IsLimit As Boolean = MainForm.Validation.IsNumeric(NewText)
+        Select Case Text
+            Case "Remarks"
+                MainForm.RemarksLabel.Text = NewText
+                MainForm.Chart1.Titles("Remarks").Text = NewText
+            Case "X mini"
+                ' A limit that is not a number is not taken, since the main window reads the
+                ' captions back with CDbl.
+                If IsLimit Then
+                    MainForm.XminiButton.Text = NewText
+                    If Not MainForm.XautoCheckBox.Checked Then Area.AxisX.Minimum = CDbl(NewText)
+                End If
+            Case "X max"
+                If IsLimit Then
+                    MainForm.XmaxButton.Text = NewText
+                    If Not MainForm.XautoCheckBox.Checked Then Area.AxisX.Maximum = CDbl(NewText)
+                End If
+            Case "Y mini"
+                If IsLimit Then
+                    MainForm.YminiButton.Text = NewText
+                    If Not MainForm.YautoCheckBox.Checked Then Area.AxisY.Minimum = CDbl(NewText)
+                End If
+            Case "Y max"
+                If IsLimit Then
+                    MainForm.YmaxButton.Text = NewText
+                    If Not MainForm.YautoCheckBox.Checked Then Area.AxisY.Maximum = CDbl(NewText)
+                End If
+            Case "Title"
+                ' Header cells 3 to 5 give the captions of the three Y-Axis menu items.
+                Dim Items As ToolStripMenuItem() = {MainForm.ToolStripMenuItem11, MainForm.ToolStripMenuItem12, MainForm.ToolStripMenuItem13}
+                For Column As Integer = 3 To 5
+                    If MainForm.DataGridView1.Item(Column, 0).Selected Then
+                        MainForm.DataGridView1.Item(Column, 0).Value = NewText
+                        Items(Column - 3).Text = NewText
+                    End If
+                Next
+            Case "Data"
+                MainForm.DataGridView1.CurrentCell.Value = NewText
+                ' Asks the main window to redraw the chart.
+                StatisticsData.OpForm_F = 1
+        End Select
+        Me.Close()
+    End Sub
+End Class

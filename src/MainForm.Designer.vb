@@ -791,8 +791,8 @@ Partial Class MainForm
         '
         'BindingSource1
         '
-        Me.BindingSource1.DataMember = "Table1"
         Me.BindingSource1.DataSource = Me.DataSet1
+        Me.BindingSource1.DataMember = "Table1"
         '
         'DataSet1
         '

@@ -25,12 +25,12 @@ Public Class Statistics
             Next
             .Rows.Item(0).Cells(0).Value = ""
             ' If none of the three modes is checked, the header value stays empty.
-            If main.ToolStripMenuItem11.Checked = True Then
-                .Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem11.Text
-            ElseIf main.ToolStripMenuItem12.Checked = True Then
-                .Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem12.Text
-            ElseIf main.ToolStripMenuItem13.Checked = True Then
-                .Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem13.Text
+            If MainForm.ToolStripMenuItem11.Checked = True Then
+                .Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem11.Text
+            ElseIf MainForm.ToolStripMenuItem12.Checked = True Then
+                .Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem12.Text
+            ElseIf MainForm.ToolStripMenuItem13.Checked = True Then
+                .Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem13.Text
             End If
             .Rows.Item(1).Cells(0).Value = "N"
             .Rows.Item(2).Cells(0).Value = "Total"
@@ -41,7 +41,7 @@ Public Class Statistics
             .Rows.Item(7).Cells(0).Value = "Std Dev"
             .Rows.Item(8).Cells(0).Value = "CV(%)"
 
-            x = main.DataSet1.Tables("Table1").Rows.Count
+            x = MainForm.DataSet1.Tables("Table1").Rows.Count
             ' With exactly one row in Table1, every value cell is blanked. Any other count, zero
             ' included, shows the preformatted strings.
             If x = 1 Then
@@ -69,20 +69,20 @@ Public Class Statistics
         ' Column 4, 5 or 6 of Table1 row x follows the mode. If the lookup throws, the header
         ' keeps the plain mode text set above.
         Try
-            If main.ToolStripMenuItem11.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem11.Text & "(" & main.DataSet1.Tables("Table1").Rows.Item(x)(4) & ")"
-            ElseIf main.ToolStripMenuItem12.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem12.Text & "(" & main.DataSet1.Tables("Table1").Rows.Item(x)(5) & ")"
-            ElseIf main.ToolStripMenuItem13.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem13.Text & "(" & main.DataSet1.Tables("Table1").Rows.Item(x)(6) & ")"
+            If MainForm.ToolStripMenuItem11.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem11.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(4) & ")"
+            ElseIf MainForm.ToolStripMenuItem12.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem12.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(5) & ")"
+            ElseIf MainForm.ToolStripMenuItem13.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem13.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(6) & ")"
             End If
         Catch ex As Exception
-            If main.ToolStripMenuItem11.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem11.Text
-            ElseIf main.ToolStripMenuItem12.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem12.Text
-            ElseIf main.ToolStripMenuItem13.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = main.ToolStripMenuItem13.Text
+            If MainForm.ToolStripMenuItem11.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem11.Text
+            ElseIf MainForm.ToolStripMenuItem12.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem12.Text
+            ElseIf MainForm.ToolStripMenuItem13.Checked = True Then
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem13.Text
             End If
         End Try
 
@@ -113,8 +113,8 @@ Public Class Statistics
         DataGridView1.Location = New Point(0, 40)
         Label1.Visible = True
         Label2.Visible = True
-        Label1.Text = main.Chart1.Titles("Date").Text
-        Label2.Text = main.Chart1.Titles("Name").Text
+        Label1.Text = MainForm.Chart1.Titles("Date").Text
+        Label2.Text = MainForm.Chart1.Titles("Name").Text
         Dim bmp As Bitmap = New Bitmap(Panel1.Width, Panel1.Height)
         Panel1.DrawToBitmap(bmp, New Rectangle(0, 0, Panel1.Width, Panel1.Height))
         ' Prints as a single page, with the panel image offset 20 right and 10 down.

@@ -743,7 +743,6 @@ Partial Public Class MainForm
             ElseIf result = DialogResult.No Then
 
                 Call SaveMySettings()
-                Application.Exit()
 
 
             ElseIf result = DialogResult.Cancel Then
@@ -757,7 +756,6 @@ Partial Public Class MainForm
         ElseIf FirstClear = 0 Then
 
             Call SaveMySettings()
-            Application.Exit()
 
         End If
 

@@ -90,6 +90,7 @@ Partial Public Class MainForm
                 If Strings.Left(RecvDat2, 1) = vbLf Then
                     RecvDat2 = Strings.Right(RecvDat2, Len(RecvDat2) - 1)
                 End If
+                CheckAnd()
 
                 HeadNum = 0
                 Dim y As Short

@@ -12,6 +12,9 @@ Module Ui
     Private Pump As Form
     Private ReadOnly Lock As New Object
 
+    ''' <summary>What the main window showed right after it opened: header row, commands, chart points (x, y) and name.</summary>
+    Public Opened As (Header As String(), Commands As String(), Points As Double(), Name As String)
+
     ''' <summary>The main window, made and shown as My.Application makes it: the default instance.</summary>
     Function Main() As MainForm
         SyncLock Lock
@@ -36,7 +39,14 @@ Module Ui
                                                                                  f.Dispose()
                                                                              Next
                                                                          End Sub)
-                Run(Sub() WindowsApplication1.My.MyProject.Forms.MainForm.Show())
+                Run(Sub()
+                        Dim m As MainForm = WindowsApplication1.My.MyProject.Forms.MainForm
+                        m.Show()
+                        Opened = (Enumerable.Range(0, 6).Select(Function(c) CStr(m.DataGridView1(c, 0).Value)).ToArray(),
+                                  m.ComboBox1.Items.Cast(Of String)().ToArray(),
+                                  m.Chart1.Series("Table1").Points.SelectMany(Function(p) {p.XValue, p.YValues(0)}).ToArray(),
+                                  m.Chart1.Titles("Name").Text)
+                    End Sub)
             End If
         End SyncLock
         Return Run(Function() WindowsApplication1.My.MyProject.Forms.MainForm)
@@ -56,6 +66,15 @@ Module Ui
         Run(Sub() m.Invoke(Main(), args))
     End Sub
 
+    ''' <summary>Reads or sets one of the main window's private fields.</summary>
+    Function Field(ByVal name As String) As Object
+        Return Run(Function() GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Main()))
+    End Function
+
+    Sub SetField(ByVal name As String, ByVal value As Object)
+        Run(Sub() GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Main(), value))
+    End Sub
+
     ''' <summary>Waits, with the message loop running, until the condition holds.</summary>
     Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10)
         Dim limit As Date = Now.AddSeconds(seconds)
@@ -66,15 +85,16 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' When a window whose caption is <paramref name="caption"/> opens, does <paramref name="act"/>
+    ''' When a window whose caption is <paramref name="caption"/> (or, for Nothing, any new window) opens, does <paramref name="act"/>
     ''' on it (on the UI thread); then clicks its button captioned <paramref name="button"/>.
     ''' </summary>
     Sub Answer(ByVal caption As String, ByVal button As String, Optional ByVal act As Action(Of Form) = Nothing)
         Run(Sub()
+                Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
                 Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
                 AddHandler poll.Tick, Sub()
                                           For Each f As Form In Application.OpenForms
-                                              If f.Visible AndAlso f.Text = caption Then
+                                              If f.Visible AndAlso If(caption Is Nothing, Not before.Contains(f), f.Text = caption) Then
                                                   poll.Stop()
                                                   If act IsNot Nothing Then act(f)
                                                   Click(f, button)
@@ -95,6 +115,17 @@ Module Ui
             Click(c, caption)
         Next
     End Sub
+
+    ''' <summary>Starts a new log with File > New, past its prompt.</summary>
+    Sub Fresh()
+        SetField("FirstClear", CByte(0))
+        Run(Sub() Main().NewStripMenuItem.PerformClick())
+    End Sub
+
+    ''' <summary>The folder that holds src/, stubs/ and tests/.</summary>
+    Function Root() As String
+        Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location), "..", "..", "..", ".."))
+    End Function
 
     ''' <summary>The rows of Table1 as text, the header row first.</summary>
     Function Rows() As List(Of String())

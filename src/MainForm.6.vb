@@ -400,11 +400,11 @@ Partial Public Class MainForm
                     ' selected rows are contiguous.
                     If Line1 >= Line2 Then
                         For count = 1 To Lineadd
-                            DataGridView1.Rows.RemoveAt(Line2)
+                            DataSet1.Tables("Table1").Rows.RemoveAt(Line2)
                         Next
                     ElseIf Line1 < Line2 Then
                         For count = 1 To Lineadd
-                            DataGridView1.Rows.RemoveAt(Line1)
+                            DataSet1.Tables("Table1").Rows.RemoveAt(Line1)
                         Next
                     End If
                 Else : Exit Sub

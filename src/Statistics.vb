@@ -19,8 +19,8 @@ Public Class Statistics
             ii = Num(1).Length
         End If
         With DataGridView1
-            ' The rows below use indices 0 to 8, nine in all, while this loop adds eight.
-            For i As Byte = 0 To 7
+            ' The rows below use indices 0 to 8, nine in all.
+            For i As Byte = 0 To 8
                 .Rows.Add()
             Next
             .Rows.Item(0).Cells(0).Value = ""

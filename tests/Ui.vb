@@ -86,18 +86,21 @@ Module Ui
 
     ''' <summary>
     ''' When a window whose caption is <paramref name="caption"/> (or, for Nothing, any new window) opens, does <paramref name="act"/>
-    ''' on it (on the UI thread); then clicks its button captioned <paramref name="button"/>.
+    ''' on it (on the UI thread); then clicks its button captioned <paramref name="button"/>, or, for
+    ''' Nothing, closes it.
     ''' </summary>
     Sub Answer(ByVal caption As String, ByVal button As String, Optional ByVal act As Action(Of Form) = Nothing)
         Run(Sub()
                 Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
                 Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
+                Dim limit As Date = Now.AddSeconds(10)
                 AddHandler poll.Tick, Sub()
+                                          If Now > limit Then poll.Stop()
                                           For Each f As Form In Application.OpenForms
                                               If f.Visible AndAlso If(caption Is Nothing, Not before.Contains(f), f.Text = caption) Then
                                                   poll.Stop()
                                                   If act IsNot Nothing Then act(f)
-                                                  Click(f, button)
+                                                  If button Is Nothing Then f.Close() Else Click(f, button)
                                                   Exit For
                                               End If
                                           Next
@@ -105,6 +108,20 @@ Module Ui
                 poll.Start()
             End Sub)
     End Sub
+
+    ''' <summary>Answers the next file dialog with <paramref name="path"/> and its button <paramref name="button"/>.</summary>
+    Sub AnswerFile(ByVal path As String, ByVal button As String)
+        Answer(Nothing, button, Sub(f) Find(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path)
+    End Sub
+
+    Function Find(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(Find(Of T)(c))
+        Next
+        Return found
+    End Function
 
     Private Sub Click(ByVal parent As Control, ByVal caption As String)
         For Each c As Control In parent.Controls
@@ -126,6 +143,15 @@ Module Ui
     Function Root() As String
         Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location), "..", "..", "..", ".."))
     End Function
+
+    ''' <summary>Logs one reading as Timer3_Tick does once the balance has sent it during a run.</summary>
+    Sub Log(ByVal reading As String)
+        SetField("FirstClear", CByte(1))
+        SetField("RecvDat", reading)
+        SetField("Recv_Flag", True)
+        SetField("FirstDelete", CByte(1))
+        Handler("Timer3_Tick", Nothing, EventArgs.Empty)
+    End Sub
 
     ''' <summary>The rows of Table1 as text, the header row first.</summary>
     Function Rows() As List(Of String())

@@ -431,13 +431,14 @@ Partial Public Class MainForm
 
         AddHandler pd.PrintPage, AddressOf pd_PrintPage         ' イベントハンドラを追加します
 
-        PrintDialog1.Document = pd                              ' 印刷ダイアログや印刷プレビューダイアログで印刷するときは設定する必要があります。
+        ' The dialog gets the document's settings, not the document: Mono's PrintDialog prints a
+        ' document it holds as soon as OK is pressed, which would leave the preview empty.
+        PrintDialog1.PrinterSettings = pd.PrinterSettings
         ppv.Document = pd                                       ' 印刷ダイアログや印刷プレビューダイアログで印刷するときは設定する必要があります。
 
         Dim result As DialogResult = PrintDialog1.ShowDialog()
 
         If result = Windows.Forms.DialogResult.OK Then
-            PrintDialog1.Document = pd                          ' 印刷ダイアログや印刷プレビューダイアログで印刷するときは設定する必要があります。        '
             ppv.Document = pd                                   '       〃        〃           〃                          〃
             ppv.ShowDialog()
 

@@ -97,7 +97,7 @@ Public Class Statistics
         AddHandler pd.PrintPage, AddressOf pd_PrintPage
 
         Dim dlg As New PrintDialog
-        dlg.Document = pd
+        dlg.PrinterSettings = pd.PrinterSettings
 
         'Print the document.
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then

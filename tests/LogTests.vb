@@ -60,6 +60,22 @@ Public Class LogJobTests
     End Sub
 
     <Fact>
+    Sub AFileDroppedOnTheChartOpens()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllText(file, "No.,Date,time,Header,Data,Unit" & vbCrLf & "1,2026/12/15,10:00:00,ST,+00012.50,g" & vbCrLf & "2,2026/12/15,10:00:05,ST,+00013.75,g" & vbCrLf &
+                             "Axis,4,0,180,0,100,0,30,3,2,0" & vbCrLf & "Date,2026/12/15 10:00:05" & vbCrLf & "Memo,Dropped" & vbCrLf)
+        Ui.Fresh()
+        Dim drop As New DataObject(DataFormats.FileDrop, {file})
+        Ui.Handler("Chart1_DragDrop", Main.Chart1, New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Assert.Equal({"+00012.50", "+00013.75"}, Ui.Rows().Skip(1).Select(Function(r) r(4)))
+        Ui.Run(Sub()
+                   Assert.Equal("Dropped", Main.RemarksLabel.Text)
+                   Assert.Equal(Path.GetFileName(file), Main.Chart1.Titles("Name").Text)
+                   Assert.Equal({12.5, 13.75}, Main.Chart1.Series("Table1").Points.Select(Function(p) p.YValues(0)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub OpenRefusesAnotherExtension()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".dat")
         IO.File.WriteAllText(file, "No.,Date" & vbCrLf)

@@ -107,6 +107,83 @@ Public Class SerialTests
             Process.Start("kill", pair.Id.ToString()).WaitForExit()
         End Try
     End Sub
+    <Fact>
+    Sub SerialSettingsAreUsedWhenThePortOpensAndComeBackCheckedAtTheNextStart()
+        Prepare(Balance.Port, False)
+        Ui.Run(Sub()
+                   Main.BaudRateToolStripMenuItem9600.PerformClick()
+                   Main.ParityToolStripMenuItemNone.PerformClick()
+                   Main.LengthToolStripMenuItem8.PerformClick()
+                   Main.StopBitToolStripMenuItem2.PerformClick()
+                   Main.Button1.PerformClick()
+                   Assert.True(Main.SerialPort1.IsOpen)
+                   Assert.Equal(9600, Main.SerialPort1.BaudRate)
+                   Assert.Equal(IO.Ports.Parity.None, Main.SerialPort1.Parity)
+                   Assert.Equal(8, Main.SerialPort1.DataBits)
+                   Assert.Equal(IO.Ports.StopBits.Two, Main.SerialPort1.StopBits)
+                   Main.Button1.PerformClick()
+                   Main.BaudRateToolStripMenuItem9600.Checked = False
+                   Main.StopBitToolStripMenuItem2.Checked = False
+               End Sub)
+        Ui.Handler("LoadMySettings")
+        Ui.Run(Sub()
+                   Assert.True(Main.BaudRateToolStripMenuItem9600.Checked)
+                   Assert.True(Main.StopBitToolStripMenuItem2.Checked)
+                   Assert.Equal(Balance.Port, Main.COM1ToolStripComboBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub AutoStopEndsLoggingByItself()
+        Prepare(Balance.Port, True)
+        Ui.Run(Sub()
+                   Main.CheckBox2.Checked = True
+                   Main.AutostopTextBox.Text = "0.02"
+                   Main.Button1.PerformClick()
+               End Sub)
+        Ui.WaitFor(Function() Main.Button1.Text = "Stop")
+        Ui.WaitFor(Function() Main.Button1.Text = "Start")
+        Ui.Run(Sub()
+                   Main.CheckBox2.Checked = False
+                   Assert.False(Main.SerialPort1.IsOpen)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub TheSecondsBoxTakesOnlyNumbersAndEnterRevertsABadEntry()
+        Ui.Run(Sub() Main.RepeatTextBox.Text = "2")
+        Dim letter As New KeyPressEventArgs("a"c)
+        Ui.Handler("RepeatTextBox_KeyPress", Main.RepeatTextBox, letter)
+        Assert.True(letter.Handled)
+        Ui.Handler("RepeatTextBox_KeyPress", Main.RepeatTextBox, New KeyPressEventArgs(ChrW(13)))
+        Ui.Run(Sub() Main.RepeatTextBox.Text = "1..5")
+        Ui.Handler("RepeatTextBox_KeyPress", Main.RepeatTextBox, New KeyPressEventArgs(ChrW(13)))
+        Ui.Run(Sub() Assert.Equal("2", Main.RepeatTextBox.Text))
+    End Sub
+
+    <Fact>
+    Sub ATypedCommandJoinsTheListAndIsWhatGoesOut()
+        Dim pair As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyS23 pty,raw,echo=0,link=/tmp/ttyS23.peer") With {.UseShellExecute = False})
+        Try
+            Ui.WaitFor(Function() IO.File.Exists("/tmp/ttyS23.peer"))
+            Prepare("/dev/ttyS23", False)
+            Ui.Run(Sub() Main.ComboBox1.Text = "SIR")
+            Ui.Handler("ComboBox1_KeyDown", Main.ComboBox1, New KeyEventArgs(Keys.Enter))
+            Ui.Run(Sub()
+                       Assert.Contains("SIR", Main.ComboBox1.Items.Cast(Of String)())
+                       Main.Button1.PerformClick()
+                       Main.Button6.PerformClick()
+                   End Sub)
+            Using peer As New IO.FileStream("/tmp/ttyS23.peer", IO.FileMode.Open)
+                Dim sent(4) As Byte
+                Assert.Equal(5, peer.Read(sent, 0, 5))
+                Assert.Equal("SIR" & vbCrLf, Text.Encoding.ASCII.GetString(sent))
+            End Using
+            Ui.Run(Sub() Main.Button1.PerformClick())
+        Finally
+            Process.Start("kill", pair.Id.ToString()).WaitForExit()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>How Timer3_Tick splits one reading into the Header, Data and Unit of its row.</summary>

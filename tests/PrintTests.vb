@@ -1,0 +1,57 @@
+Imports System.IO
+
+''' <summary>Printing reaches the printer stand-in, a CUPS queue that writes PDF files to ~/PDF.</summary>
+Public Class PrintTests
+    Private ReadOnly Main As WindowsApplication1.MainForm = Ui.Main()
+    Private ReadOnly Printed As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Private Function PdfCount() As Integer
+        Return If(Directory.Exists(Printed), Directory.GetFiles(Printed, "*.pdf").Length, 0)
+    End Function
+
+    Private Sub WaitForPdf(ByVal before As Integer)
+        Dim limit As Date = Now.AddSeconds(20)
+        While PdfCount() = before AndAlso Now < limit
+            Threading.Thread.Sleep(200)
+        End While
+        Threading.Thread.Sleep(1500)
+        Assert.Equal(before + 1, PdfCount())
+    End Sub
+
+    <Fact>
+    Sub PrintShowsThePreviewOfTheChartPageAndPrintsIt()
+        Ui.Fresh()
+        Ui.Log("ST,+00012.50  g")
+        Dim before As Integer = PdfCount()
+        Dim pages As Integer = 0
+        Ui.Answer(Nothing, "OK", Sub(f)
+                                     ' The preview opens once the print dialog is confirmed.
+                                     Ui.Answer(Nothing, Nothing, Sub(preview)
+                                                                     Dim shown = DirectCast(preview, PrintPreviewDialog)
+                                                                     Dim controller As New Drawing.Printing.PreviewPrintController
+                                                                     shown.Document.PrintController = controller
+                                                                     shown.Document.Print()
+                                                                     pages = controller.GetPreviewPageInfo().Length
+                                                                     shown.Document.PrintController = New Drawing.Printing.StandardPrintController
+                                                                     shown.Document.Print()
+                                                                 End Sub)
+                                 End Sub)
+        Ui.Run(Sub() Main.PrintPToolStripMenuItem.PerformClick())
+        Assert.Equal(1, pages)
+        WaitForPdf(before)
+    End Sub
+
+    <Fact>
+    Sub StatisticsPrintPrintsThem()
+        Ui.Fresh()
+        Ui.Log("ST,+00012.50  g")
+        Ui.Log("ST,+00013.50  g")
+        Dim before As Integer = PdfCount()
+        Ui.Answer("Statistics", Nothing, Sub(f)
+                                             Ui.Answer(Nothing, "OK")
+                                             DirectCast(f.MainMenuStrip.Items("PrintToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+                                         End Sub)
+        Ui.Run(Sub() Main.StatisticsToolStripMenuItem.PerformClick())
+        WaitForPdf(before)
+    End Sub
+End Class

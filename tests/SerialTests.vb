@@ -81,14 +81,28 @@ Public Class SerialTests
                End Sub)
     End Sub
 
+    ''' <summary>Runs <paramref name="body"/> with the program set to <paramref name="port"/>, one end of a
+    ''' pseudo-terminal pair whose other end is <see cref="PeerOf"/>.</summary>
+    Private Shared Function PeerOf(ByVal port As String) As String
+        Return "/tmp/" & IO.Path.GetFileName(port) & ".peer"
+    End Function
+
+    Private Sub OnPortPair(ByVal port As String, ByVal body As Action)
+        Dim pair As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & PeerOf(port)) With {.UseShellExecute = False})
+        Try
+            Ui.WaitFor(Function() IO.File.Exists(PeerOf(port)))
+            Prepare(port, False)
+            body()
+        Finally
+            Process.Start("kill", pair.Id.ToString()).WaitForExit()
+        End Try
+    End Sub
+
     <Fact>
     Sub ALineOfOver1000CharactersWithoutCrIsACommunicationError()
-        Dim pair As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyS22 pty,raw,echo=0,link=/tmp/ttyS22.peer") With {.UseShellExecute = False})
-        Try
-            Ui.WaitFor(Function() IO.File.Exists("/tmp/ttyS22.peer"))
-            Prepare("/dev/ttyS22", False)
+        OnPortPair("/dev/ttyS22", Sub()
             Ui.Run(Sub() Main.Button1.PerformClick())
-            Using peer As New IO.FileStream("/tmp/ttyS22.peer", IO.FileMode.Open)
+            Using peer As New IO.FileStream(PeerOf("/dev/ttyS22"), IO.FileMode.Open)
                 For i As Integer = 1 To 11
                     peer.Write(Text.Encoding.ASCII.GetBytes(New String("A"c, 100)), 0, 100)
                     peer.Flush()
@@ -103,10 +117,9 @@ Public Class SerialTests
                        Assert.False(errors.Visible)
                        Main.Button1.PerformClick()
                    End Sub)
-        Finally
-            Process.Start("kill", pair.Id.ToString()).WaitForExit()
-        End Try
+        End Sub)
     End Sub
+
     <Fact>
     Sub SerialSettingsAreUsedWhenThePortOpensAndComeBackCheckedAtTheNextStart()
         Prepare(Balance.Port, False)
@@ -163,10 +176,7 @@ Public Class SerialTests
 
     <Fact>
     Sub ATypedCommandJoinsTheListAndIsWhatGoesOut()
-        Dim pair As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyS23 pty,raw,echo=0,link=/tmp/ttyS23.peer") With {.UseShellExecute = False})
-        Try
-            Ui.WaitFor(Function() IO.File.Exists("/tmp/ttyS23.peer"))
-            Prepare("/dev/ttyS23", False)
+        OnPortPair("/dev/ttyS23", Sub()
             Ui.Run(Sub() Main.ComboBox1.Text = "SIR")
             Ui.Handler("ComboBox1_KeyDown", Main.ComboBox1, New KeyEventArgs(Keys.Enter))
             Ui.Run(Sub()
@@ -174,15 +184,13 @@ Public Class SerialTests
                        Main.Button1.PerformClick()
                        Main.Button6.PerformClick()
                    End Sub)
-            Using peer As New IO.FileStream("/tmp/ttyS23.peer", IO.FileMode.Open)
+            Using peer As New IO.FileStream(PeerOf("/dev/ttyS23"), IO.FileMode.Open)
                 Dim sent(4) As Byte
                 Assert.Equal(5, peer.Read(sent, 0, 5))
                 Assert.Equal("SIR" & vbCrLf, Text.Encoding.ASCII.GetString(sent))
             End Using
             Ui.Run(Sub() Main.Button1.PerformClick())
-        Finally
-            Process.Start("kill", pair.Id.ToString()).WaitForExit()
-        End Try
+        End Sub)
     End Sub
 End Class
 

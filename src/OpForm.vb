@@ -7,33 +7,18 @@ Public Class OpForm
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim NewText As String = TextBox1.Text
         Dim Area As DataVisualization.Charting.ChartArea = MainForm.Chart1.ChartAreas("ChartArea1")
-        Dim IsLimit As Boolean = MainForm.Validation.IsNumeric(NewText)
         Select Case Text
             Case "Remarks"
                 MainForm.RemarksLabel.Text = NewText
                 MainForm.Chart1.Titles("Remarks").Text = NewText
             Case "X mini"
-                ' A limit that is not a number is not taken, since the main window reads the
-                ' captions back with CDbl.
-                If IsLimit Then
-                    MainForm.XminiButton.Text = NewText
-                    If Not MainForm.XautoCheckBox.Checked Then Area.AxisX.Minimum = CDbl(NewText)
-                End If
+                TakeLimit(NewText, MainForm.XminiButton, MainForm.XautoCheckBox, Sub(v) Area.AxisX.Minimum = v)
             Case "X max"
-                If IsLimit Then
-                    MainForm.XmaxButton.Text = NewText
-                    If Not MainForm.XautoCheckBox.Checked Then Area.AxisX.Maximum = CDbl(NewText)
-                End If
+                TakeLimit(NewText, MainForm.XmaxButton, MainForm.XautoCheckBox, Sub(v) Area.AxisX.Maximum = v)
             Case "Y mini"
-                If IsLimit Then
-                    MainForm.YminiButton.Text = NewText
-                    If Not MainForm.YautoCheckBox.Checked Then Area.AxisY.Minimum = CDbl(NewText)
-                End If
+                TakeLimit(NewText, MainForm.YminiButton, MainForm.YautoCheckBox, Sub(v) Area.AxisY.Minimum = v)
             Case "Y max"
-                If IsLimit Then
-                    MainForm.YmaxButton.Text = NewText
-                    If Not MainForm.YautoCheckBox.Checked Then Area.AxisY.Maximum = CDbl(NewText)
-                End If
+                TakeLimit(NewText, MainForm.YmaxButton, MainForm.YautoCheckBox, Sub(v) Area.AxisY.Maximum = v)
             Case "Title"
                 ' Header cells 3 to 5 give the captions of the three Y-Axis menu items.
                 Dim Items As ToolStripMenuItem() = {MainForm.ToolStripMenuItem11, MainForm.ToolStripMenuItem12, MainForm.ToolStripMenuItem13}
@@ -49,5 +34,15 @@ Public Class OpForm
                 StatisticsData.OpForm_F = 1
         End Select
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Puts a scale limit on its button, and on the chart while that axis is not on auto. A limit
+    ''' that is not a number is not taken, since the main window reads the captions back with CDbl.
+    ''' </summary>
+    Private Sub TakeLimit(ByVal NewText As String, ByVal Limit As Button, ByVal Auto As CheckBox, ByVal Apply As Action(Of Double))
+        If Not MainForm.Validation.IsNumeric(NewText) Then Exit Sub
+        Limit.Text = NewText
+        If Not Auto.Checked Then Apply(CDbl(NewText))
     End Sub
 End Class

@@ -66,11 +66,7 @@ Module Ui
         Run(Sub() m.Invoke(Main(), args))
     End Sub
 
-    ''' <summary>Reads or sets one of the main window's private fields.</summary>
-    Function Field(ByVal name As String) As Object
-        Return Run(Function() GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Main()))
-    End Function
-
+    ''' <summary>Sets one of the main window's private fields.</summary>
     Sub SetField(ByVal name As String, ByVal value As Object)
         Run(Sub() GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Main(), value))
     End Sub

@@ -308,8 +308,8 @@ Partial Public Class MainForm
 
         Try
 
-            '「２」は文字ヘッダ分の行数
-            For iRow = 2 To MyDt.Rows.Count
+            '「１」は文字ヘッダ分の行数
+            For iRow = 1 To MyDt.Rows.Count
 
                 For iCol = 0 To MyDt.Columns.Count
 
@@ -735,7 +735,7 @@ Partial Public Class MainForm
                     Exit Sub
                 End If
 
-                ' On Yes the form closes without SaveMySettings.
+                Call SaveMySettings()
                 ToolStripTextBox5.Text = System.IO.Path.GetFileName(SaveFileDialog1.FileName)
 
                 Chart1.Titles("Name").Text = System.IO.Path.GetFileName(SaveFileDialog1.FileName)

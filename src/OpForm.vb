@@ -36,6 +36,14 @@ Public Class OpForm
         Me.Close()
     End Sub
 
+    ''' <summary>Each time the dialog opens, its text is selected in the focused box, so typing replaces it and Enter takes it.</summary>
+    Private Sub OpForm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Visible Then
+            TextBox1.Select()
+            TextBox1.SelectAll()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Puts a scale limit on its button, and on the chart while that axis is not on auto. A limit
     ''' that is not a number is not taken, since the main window reads the captions back with CDbl.

@@ -47,6 +47,28 @@ Public Class LogTests
                    Assert.Equal(2, Main.Chart1.Series("Table1").Points.Count)
                End Sub)
     End Sub
+    <Fact>
+    Sub DataSaveOfOneReadingWritesItsRow()
+        Ui.Fresh()
+        Ui.Log("ST,+00012.50  g")
+        Dim file As String = NewFile(".csv")
+        Ui.AnswerFile(file, "Save")
+        Ui.Run(Sub() Main.DataSaveToolStripMenuItem.PerformClick())
+        Assert.EndsWith(",ST,+00012.50,g", IO.File.ReadAllLines(file)(1))
+    End Sub
+
+    <Fact>
+    Sub EndWithYesSavesTheDataAndTheSettings()
+        Ui.Fresh()
+        Ui.Run(Sub() Main.ToolStripMenuItem1.PerformClick())
+        WindowsApplication1.My.MySettings.Default.Line = 2
+        Ui.Log("ST,+00012.50  g")
+        Dim file As String = NewFile(".csv")
+        Ui.Answer(Nothing, "Yes", Sub(f) Ui.AnswerFile(file, "Save"))
+        Ui.Handler("Form1_Closing", Main, New ComponentModel.CancelEventArgs())
+        Assert.True(IO.File.Exists(file))
+        Assert.Equal(1, CInt(WindowsApplication1.My.MySettings.Default.Line))
+    End Sub
 End Class
 
 Public Class LogJobTests
@@ -108,7 +130,7 @@ Public Class LogJobTests
     <Fact>
     Sub NewAsksThenClearsToTheHeaderRow()
         LogValues("ST,+00012.50  g", "ST,+00013.75  g")
-        Ui.Answer("RsWeight", "Yes")
+        Ui.Answer(Nothing, "Yes")
         Ui.Run(Sub() Main.NewStripMenuItem.PerformClick())
         Assert.Equal({"No.", "Date", "Time", "Header", "Data", "Unit"}, Ui.Rows().Single().Take(6))
         Ui.Run(Sub()
@@ -193,7 +215,7 @@ Public Class LogJobTests
     Sub ClosingWithUnsavedDataAsksAndCancelStays()
         LogValues("ST,+00001.00  g")
         Dim asked As Boolean = False
-        Ui.Answer("RsWeight", "Cancel", Sub(f) asked = True)
+        Ui.Answer(Nothing, "Cancel", Sub(f) asked = True)
         Ui.Run(Sub() Main.Close())
         Assert.True(asked)
         Ui.Run(Sub() Assert.True(Main.Visible))

@@ -31,6 +31,21 @@ Public Class OpFormTests
     End Sub
 
     <Fact>
+    Sub EachTimeItOpensTypingReplacesTheText()
+        Ui.Fresh()
+        ' The first time, OK is clicked, which leaves the focus on it.
+        Ui.Answer("X max", "OK", Sub(f) Ui.Find(Of Button)(f).Single().Focus())
+        Ui.Run(Sub() Main.XmaxButton.PerformClick())
+        Dim ready As Boolean = False
+        Ui.Answer("X max", "OK", Sub(f)
+                                     Dim box As TextBox = Ui.Find(Of TextBox)(f).Single()
+                                     ready = box.Focused AndAlso box.SelectionLength = box.TextLength
+                                 End Sub)
+        Ui.Run(Sub() Main.XmaxButton.PerformClick())
+        Assert.True(ready)
+    End Sub
+
+    <Fact>
     Sub ATitleReachesTheHeaderCellTheMenuAndTheChart()
         Ui.Fresh()
         Ui.Log("ST,+00012.50  g")

@@ -313,6 +313,8 @@ Partial Public Class MainForm
                     ' one row exists.
                     If CheckBox7.Checked AndAlso DataGridView1.RowCount > 1 Then
                         DataGridView1.FirstDisplayedScrollingRowIndex = DataGridView1.RowCount - 1
+                        ' Mono only stores the index above; a current cell is scrolled into view.
+                        DataGridView1.CurrentCell = DataGridView1(0, DataGridView1.RowCount - 1)
                     End If
 
                     With Chart1

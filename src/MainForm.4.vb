@@ -431,12 +431,23 @@ Partial Public Class MainForm
 
         AddHandler pd.PrintPage, AddressOf pd_PrintPage         ' イベントハンドラを追加します
 
-        ' The dialog gets the document's settings, not the document: Mono's PrintDialog prints a
-        ' document it holds as soon as OK is pressed, which would leave the preview empty.
+        ' The dialog gets the document's settings, not the document: on OK, Mono's PrintDialog wraps
+        ' a document's PrintController in a PrintControllerWithStatusDialog, which the preview keeps,
+        ' so the page went to the printer and the preview stayed empty.
         PrintDialog1.PrinterSettings = pd.PrinterSettings
         ppv.Document = pd                                       ' 印刷ダイアログや印刷プレビューダイアログで印刷するときは設定する必要があります。
 
         Dim result As DialogResult = PrintDialog1.ShowDialog()
+
+        ' Mono's preview leaves its print button (the first of its ToolBar) empty, so it prints here,
+        ' through a StandardPrintController in place of the preview's; .NET's preview has no ToolBar.
+        For Each Bar As ToolBar In ppv.Controls.OfType(Of ToolBar)()
+            AddHandler Bar.ButtonClick, Sub(s, ev)
+                                            If Bar.Buttons.IndexOf(ev.Button) <> 0 Then Exit Sub
+                                            pd.PrintController = New Drawing.Printing.StandardPrintController
+                                            pd.Print()
+                                        End Sub
+        Next
 
         If result = Windows.Forms.DialogResult.OK Then
             ppv.Document = pd                                   '       〃        〃           〃                          〃

@@ -120,6 +120,11 @@ Partial Public Class MainForm
         End If
     End Sub
 
+    ' Under Mono, Enter in this drop-down text box raises KeyUp only (no KeyDown, no KeyPress).
+    Private Sub ToolStripTextBox5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToolStripTextBox5.KeyUp
+        If e.KeyCode = Keys.Enter Then ToolStripTextBox5_KeyPress(sender, New KeyPressEventArgs(ChrW(Keys.Enter)))
+    End Sub
+
     Private Sub YautoCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YautoCheckBox.CheckedChanged 'Y軸自動
         If YautoCheckBox.Checked = True Then
             YmaxButton.BackColor = Color.Silver
@@ -162,6 +167,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.CellClick 'DataGridView選択
+        ' Under Mono, a click after a dialog has closed gives the grid no keyboard focus.
+        DataGridView1.Focus()
         If DataGridView1.CurrentCell.ColumnIndex = 0 Then
             ' Cell (0,0) selects nothing. Other cells in column 0 select the whole row, and all
             ' other cells select a single cell.

@@ -117,6 +117,10 @@ Public Class Statistics
         Label2.Text = MainForm.Chart1.Titles("Name").Text
         Dim bmp As Bitmap = New Bitmap(Panel1.Width, Panel1.Height)
         Panel1.DrawToBitmap(bmp, New Rectangle(0, 0, Panel1.Width, Panel1.Height))
+        ' Mono's DrawToBitmap paints no child controls, so each visible one is drawn at its place.
+        For Each Child As Control In Panel1.Controls
+            If Child.Visible Then Child.DrawToBitmap(bmp, Child.Bounds)
+        Next
         ' Prints as a single page, with the panel image offset 20 right and 10 down.
         e.Graphics.DrawImage(bmp, 20, 10, Panel1.Width, Panel1.Height)
 

@@ -47,6 +47,7 @@ Public Class LogTests
                    Assert.Equal(2, Main.Chart1.Series("Table1").Points.Count)
                End Sub)
     End Sub
+
     <Fact>
     Sub DataSaveOfOneReadingWritesItsRow()
         Ui.Fresh()
@@ -148,7 +149,10 @@ Public Class LogJobTests
                    grid.CurrentCell = grid(0, 1)
                    grid.Rows(1).Selected = True
                    grid.Rows(2).Selected = True
+                   Main.ComboBox1.Focus()
                End Sub)
+        Ui.Handler("DataGridView1_CellClick", Main.DataGridView1, New DataGridViewCellEventArgs(0, 2))
+        Ui.Run(Sub() Assert.True(Main.DataGridView1.Focused))
         Ui.Answer("delete", "OK")
         Ui.Handler("DataGridView1_KeyDown", Main.DataGridView1, New KeyEventArgs(Keys.Delete))
         Assert.Equal({"No.", "3"}, Ui.Rows().Select(Function(r) r(0)))
@@ -197,7 +201,8 @@ Public Class LogJobTests
     Sub FileNameEnterRenamesTheChart()
         Ui.Fresh()
         Ui.Run(Sub() Main.ToolStripTextBox5.Text = "Run7.csv")
-        Ui.Handler("ToolStripTextBox5_KeyPress", Main.ToolStripTextBox5, New KeyPressEventArgs(ChrW(13)))
+        ' Under Mono, Enter in the File Name box raises KeyUp only.
+        Ui.Run(Sub() GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ToolStripTextBox5.TextBox, {New KeyEventArgs(Keys.Enter)}))
         Ui.Run(Sub() Assert.Equal("Run7.csv", Main.Chart1.Titles("Name").Text))
     End Sub
 
@@ -208,7 +213,10 @@ Public Class LogJobTests
         For i As Integer = 1 To 40
             Ui.Log("ST,+00001.00  g")
         Next
-        Ui.Run(Sub() Assert.True(Main.DataGridView1.FirstDisplayedScrollingRowIndex > 20))
+        Ui.Run(Sub()
+                   Assert.True(Main.DataGridView1.Rows(40).Displayed)
+                   Assert.False(Main.DataGridView1.Rows(1).Displayed)
+               End Sub)
     End Sub
 
     <Fact>

@@ -18,6 +18,14 @@ Public Class PrintTests
         Assert.Equal(before + 1, PdfCount())
     End Sub
 
+    ''' <summary>The newest printed page, as an image.</summary>
+    Private Function LastPage() As Bitmap
+        Dim pdf As String = Directory.GetFiles(Printed, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
+        Dim image As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Process.Start("pdftoppm", "-r 72 -png -singlefile """ & pdf & """ " & image).WaitForExit()
+        Return New Bitmap(image & ".png")
+    End Function
+
     <Fact>
     Sub PrintShowsThePreviewOfTheChartPageAndPrintsIt()
         Ui.Fresh()
@@ -32,8 +40,9 @@ Public Class PrintTests
                                                                      shown.Document.PrintController = controller
                                                                      shown.Document.Print()
                                                                      pages = controller.GetPreviewPageInfo().Length
-                                                                     shown.Document.PrintController = New Drawing.Printing.StandardPrintController
-                                                                     shown.Document.Print()
+                                                                     ' Mono's preview has a ToolBar whose first button prints.
+                                                                     Dim bar As ToolBar = Ui.Find(Of ToolBar)(preview).Single()
+                                                                     GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
                                                                  End Sub)
                                  End Sub)
         Ui.Run(Sub() Main.PrintPToolStripMenuItem.PerformClick())
@@ -42,7 +51,7 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Sub StatisticsPrintPrintsThem()
+    Sub StatisticsPrintPrintsTheFigures()
         Ui.Fresh()
         Ui.Log("ST,+00012.50  g")
         Ui.Log("ST,+00013.50  g")
@@ -53,5 +62,9 @@ Public Class PrintTests
                                          End Sub)
         Ui.Run(Sub() Main.StatisticsToolStripMenuItem.PerformClick())
         WaitForPdf(before)
+        Using page As Bitmap = LastPage()
+            Dim dark As Integer = Enumerable.Range(0, page.Width).Sum(Function(x) Enumerable.Range(0, page.Height).Count(Function(y) page.GetPixel(x, y).GetBrightness() < 0.3))
+            Assert.True(dark > 100)
+        End Using
     End Sub
 End Class

@@ -439,18 +439,17 @@ Partial Public Class MainForm
 
         Dim result As DialogResult = PrintDialog1.ShowDialog()
 
-        ' Mono's preview leaves its print button (the first of its ToolBar) empty, so it prints here,
-        ' through a StandardPrintController in place of the preview's; .NET's preview has no ToolBar.
-        For Each Bar As ToolBar In ppv.Controls.OfType(Of ToolBar)()
-            AddHandler Bar.ButtonClick, Sub(s, ev)
-                                            If Bar.Buttons.IndexOf(ev.Button) <> 0 Then Exit Sub
-                                            pd.PrintController = New Drawing.Printing.StandardPrintController
-                                            pd.Print()
-                                        End Sub
-        Next
-
         If result = Windows.Forms.DialogResult.OK Then
             ppv.Document = pd                                   '       〃        〃           〃                          〃
+            ' Mono's preview leaves its print button (the first of its ToolBar) empty, so it prints here,
+            ' through a StandardPrintController in place of the preview's; .NET's preview has no ToolBar.
+            For Each Bar As ToolBar In ppv.Controls.OfType(Of ToolBar)()
+                AddHandler Bar.ButtonClick, Sub(s, ev)
+                                                If Bar.Buttons.IndexOf(ev.Button) <> 0 Then Exit Sub
+                                                pd.PrintController = New Drawing.Printing.StandardPrintController
+                                                pd.Print()
+                                            End Sub
+            Next
             ppv.ShowDialog()
 
         End If

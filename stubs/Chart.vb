@@ -198,8 +198,12 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Me.Owner = owner
         End Sub
 
+        ' Mono's printer Graphics (libgdiplus) puts text at about 100/72 of its place, so the chart is drawn as an image.
         Public Sub PrintPaint(ByVal graphics As Graphics, ByVal position As Rectangle)
-            Owner.Draw(graphics, position)
+            Using image As New Bitmap(position.Width, position.Height), g As Graphics = Graphics.FromImage(image)
+                Owner.Draw(g, New Rectangle(0, 0, position.Width, position.Height))
+                graphics.DrawImage(image, position)
+            End Using
         End Sub
     End Class
 

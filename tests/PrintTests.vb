@@ -48,6 +48,11 @@ Public Class PrintTests
         Ui.Run(Sub() Main.PrintPToolStripMenuItem.PerformClick())
         Assert.Equal(1, pages)
         WaitForPdf(before)
+        ' The name and date titles stand in the band above the plot, within the 1-inch margins.
+        Using page As Bitmap = LastPage()
+            Dim band As Integer = 72 + CInt((page.Height - 144) * 0.06)
+            Assert.True(Enumerable.Range(72, page.Width - 144).Any(Function(x) Enumerable.Range(72, band - 72).Any(Function(y) page.GetPixel(x, y).GetBrightness() < 0.3)))
+        End Using
     End Sub
 
     <Fact>

@@ -200,8 +200,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
         ' Mono's printer Graphics (libgdiplus) puts text at about 100/72 of its place, so the chart is drawn as an image.
         Public Sub PrintPaint(ByVal graphics As Graphics, ByVal position As Rectangle)
-            Using image As New Bitmap(position.Width, position.Height), g As Graphics = Graphics.FromImage(image)
-                Owner.Draw(g, New Rectangle(0, 0, position.Width, position.Height))
+            Using image As Bitmap = Owner.DrawnImage(position.Width, position.Height)
                 graphics.DrawImage(image, position)
             End Using
         End Sub
@@ -234,11 +233,19 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Public Sub SaveImage(ByVal imageFileName As String, ByVal format As ChartImageFormat)
-            Using image As New Bitmap(Width, Height), g As Graphics = Graphics.FromImage(image)
-                Draw(g, New Rectangle(0, 0, Width, Height))
+            Using image As Bitmap = DrawnImage(Width, Height)
                 image.Save(imageFileName, If(format = ChartImageFormat.Jpeg, ImageFormat.Jpeg, ImageFormat.Bmp))
             End Using
         End Sub
+
+        ' The chart drawn on a new bitmap of the given size.
+        Friend Function DrawnImage(ByVal imageWidth As Integer, ByVal imageHeight As Integer) As Bitmap
+            Dim image As New Bitmap(imageWidth, imageHeight)
+            Using g As Graphics = Graphics.FromImage(image)
+                Draw(g, New Rectangle(0, 0, imageWidth, imageHeight))
+            End Using
+            Return image
+        End Function
 
         Private Sub RedrawTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles RedrawTimer.Tick
             If Visible Then Invalidate()

@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 
 Public Class LogTests
     Private ReadOnly Main As WindowsApplication1.MainForm = Ui.Main()
@@ -213,10 +213,9 @@ Public Class LogJobTests
         For i As Integer = 1 To 40
             Ui.Log("ST,+00001.00  g")
         Next
-        Ui.Run(Sub()
-                   Assert.True(Main.DataGridView1.Rows(40).Displayed)
-                   Assert.False(Main.DataGridView1.Rows(1).Displayed)
-               End Sub)
+        ' Mono marks a row displayed when the grid paints it.
+        Ui.WaitFor(Function() Main.DataGridView1.Rows(40).Displayed)
+        Ui.Run(Sub() Assert.False(Main.DataGridView1.Rows(1).Displayed))
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-﻿Imports System.IO
+Imports System.IO
 
 Public Class LogTests
     Private ReadOnly Main As WindowsApplication1.MainForm = Ui.Main()

@@ -127,8 +127,9 @@ Partial Public Class MainForm
                         ' Only the first seven characters are scanned, and only characters other
                         ' than digits and ":" are kept. A "+" or "." ends the scan and is itself
                         ' dropped, since the value starts there, so "ST,+00123.45" gives "ST,".
-                        ' Setting iChr to 7 makes Next step to 8 and leave the loop.
-                        For iChr = 1 To 7 'Data
+                        ' Setting iChr to 7 makes Next step to 8 and leave the loop. A reading of
+                        ' four to six characters is scanned to its end.
+                        For iChr = 1 To Math.Min(7, y) 'Data
                             Mozi = RecvDat2(iChr - 1)
                             Select Case Mozi
                                 Case " " To "/" _
@@ -153,13 +154,14 @@ Partial Public Class MainForm
                     lPos = InStr(1, stf1, ",", CompareMethod.Text) Or InStr(1, stf1, ";", CompareMethod.Text)
                     If Mid(stf1, 1, 1) = "H" Or Mid(stf1, 1, 1) = "L" Then
                         stf1 = stf1.Remove(0, 1)
+                        lPos = lPos - 1
                     Else
                         ' Two or more separators mean the reading carries a second field before
                         ' the value. StfData routes the parts to other columns below.
                         If EqualNum >= 2 Then
                             Dim lPos2 As String
-                            lPos2 = InStr(lPos, stf1, ",", CompareMethod.Text) Or InStr(lPos, stf1, ";", CompareMethod.Text)
-                            stf2 = Mid(stf1, lPos + 1, lPos2 - 1) 'Unit
+                            lPos2 = InStr(lPos + 1, stf1, ",", CompareMethod.Text) Or InStr(lPos + 1, stf1, ";", CompareMethod.Text)
+                            stf2 = Mid(stf1, lPos + 1, lPos2 - lPos - 1) 'Unit
                             stf1 = Strings.Left(stf1, lPos - 1)          'Data
                             StfData = True
                         Else
@@ -537,6 +539,7 @@ Partial Public Class MainForm
                             FileOpen()
                         Else
                             MessageBox.Show("File can not open.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit Sub
                         End If
                     Else
                         Exit Sub

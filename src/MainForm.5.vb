@@ -242,7 +242,7 @@ Partial Public Class MainForm
                         OpForm.Text = "Data"
                         OpForm.TextBox1.Text = DataGridView1.CurrentCell.Value
                         OpForm.ShowDialog(Me)
-                        If DataGridView1.Item(5, 1).Selected = True Then
+                        If DataGridView1.RowCount > 1 AndAlso DataGridView1.Item(5, 1).Selected = True Then
                             If ToolStripMenuItem11.Checked = True Then
                                 Chart1.Titles("Data").Text = ToolStripMenuItem11.Text
                             ElseIf ToolStripMenuItem12.Checked = True Then
@@ -376,35 +376,42 @@ Partial Public Class MainForm
         '  RecvDat (to Recv_Flag)
         '================================================================
         Dim DataPoint As Short
+        ' This thread's own text: the UI thread clears the field Read_text when logging stops.
+        Dim Read_text As String
         If e.EventType = System.IO.Ports.SerialData.Chars Then
             If SerialPort1.BytesToRead > 0 Then
                 ' there is data at Buffer
                 Read_text = SerialPort1.ReadExisting()  'Read entire Buffer
-                ' Only the first CR in each chunk closes a reading. Any later CR in the same chunk
-                ' is carried inside NextDat along with the rest of the text.
+                ' Each CR in the chunk closes one reading, in turn. The text after the last CR is
+                ' carried in NextDat.
                 DataPoint = Read_text.IndexOf(vbCr)  'Find First "CR"
-                If DataPoint <> -1 Then
+                Do While DataPoint <> -1
                     'at Read_text "CR" presence
                     If ErrorToCR = False Then
                         'data are not error...
+                        ' Timer3 takes one reading at a time, so this one waits until it has
+                        ' taken the one before.
+                        Do While Recv_Flag AndAlso SerialPort1.IsOpen
+                            Threading.Thread.Sleep(10)
+                        Loop
                         RecvDat = NextDat & Microsoft.VisualBasic.Left(Read_text, DataPoint)
                         Recv_Flag = True
                         'RecvDat to Recv_Flag
                     End If
                     'Next Data starts after "CR" (chr(13)) +1
-                    NextDat = Microsoft.VisualBasic.Right(Read_text, Len(Read_text) - DataPoint - 1)
+                    NextDat = ""
+                    Read_text = Microsoft.VisualBasic.Right(Read_text, Len(Read_text) - DataPoint - 1)
                     ErrorToCR = False
-                    Read_text = ""  'Read_text all deleted
-                Else
-                    'Partial Data (not Terminated)
-                    NextDat &= Read_text
-                    ' Without a CR the buffer grows with every chunk. Past 1000 characters
-                    ' ErrorFlag is raised, but NextDat is not trimmed here; it is replaced at the
-                    ' next CR or cleared by DataReset.
-                    If Len(NextDat) > 1000 Then
-                        'overflow error
-                        ErrorFlag = True
-                    End If
+                    DataPoint = Read_text.IndexOf(vbCr)
+                Loop
+                'Partial Data (not Terminated)
+                NextDat &= Read_text
+                ' Without a CR the buffer grows with every chunk. Past 1000 characters
+                ' ErrorFlag is raised, but NextDat is not trimmed here; it is replaced at the
+                ' next CR or cleared by DataReset.
+                If Len(NextDat) > 1000 Then
+                    'overflow error
+                    ErrorFlag = True
                 End If
             End If
         End If

@@ -83,9 +83,8 @@ Partial Public Class MainForm
                 Dim row As DataRow = dt.NewRow()
                 'あらかじめテーブルと同じ列数を作っておき、その数だけループを回す
                 'ループの中で素直に値を入れれば OK
-                For i As Integer = 0 To sep_count
-                    ' A row shorter than the first line throws here. The Catch below then ends
-                    ' loading without adding that row.
+                ' A row shorter than the first line fills only its own fields.
+                For i As Integer = 0 To Math.Min(sep_count, fields.Length - 1)
                     row(i) = fields(i)
 
                     ' Grid columns 6 to 12 are made visible only when a data row is wide enough to
@@ -309,11 +308,12 @@ Partial Public Class MainForm
         Try
 
             '「１」は文字ヘッダ分の行数
-            For iRow = 1 To MyDt.Rows.Count
+            For iRow = 1 To MyDt.Rows.Count - 1
 
+                ' A row with no empty cell counts as filled to the last column.
                 For iCol = 0 To MyDt.Columns.Count
 
-                    If IsDBNull(MyDt.Rows(iRow)(iCol)) Then '  セルにデータがないときDataGridViewのDBNullエラーを回避
+                    If iCol = MyDt.Columns.Count OrElse IsDBNull(MyDt.Rows(iRow)(iCol)) Then '  セルにデータがないときDataGridViewのDBNullエラーを回避
                         BufferCol = iCol
 
                         ' Both branches leave the column loop. iColMax only grows, so it ends as
@@ -453,6 +453,7 @@ Partial Public Class MainForm
             ppv.ShowDialog()
 
         End If
+        ppv.Dispose()
 
         ' The marker size is restored even if printing was cancelled.
         Chart1.Series("Table1").MarkerSize = 7
@@ -550,9 +551,9 @@ Partial Public Class MainForm
                 Try
                     formatButer = S_data.ToString
                     ' Tracks the most digits after "." across rows. A value with no "." has no
-                    ' ekspData(1), and the Catch sets format back to 0.
+                    ' ekspData(1) and leaves format as it is.
                     ekspData = formatButer.Split("."c)
-                    num = Math.Max(format, ekspData(1).Length)
+                    num = Math.Max(format, If(ekspData.Length > 1, ekspData(1).Length, 0))
 
                     If format < num Then
                         format = num

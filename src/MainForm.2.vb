@@ -407,6 +407,8 @@ Partial Public Class MainForm
 
     '点滅タイマー
     Private Sub Timer2_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer2.Tick
+        ' Each resource read makes a new icon, so the one it replaces is released below.
+        Dim OldIcon As Drawing.Icon = Me.Icon
         If SerialPort1.IsOpen = True Then
             ' Mod 2 keeps the counter at 0 or 1, so the icon alternates on each tick while the
             ' port is open.
@@ -420,6 +422,7 @@ Partial Public Class MainForm
             ' When the port is closed, the icon is fixed on MISC131.
             Me.Icon = My.Resources.MISC131
         End If
+        OldIcon.Dispose()
     End Sub
 
 End Class

@@ -66,15 +66,15 @@ Public Class Statistics
             End If
 
         End With
-        ' Column 4, 5 or 6 of Table1 row x follows the mode. If the lookup throws, the header
-        ' keeps the plain mode text set above.
+        ' Column 4, 5 or 6 of the last row of Table1 follows the mode. If the lookup throws, the
+        ' header keeps the plain mode text set above.
         Try
             If MainForm.ToolStripMenuItem11.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem11.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(4) & ")"
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem11.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x - 1)(4) & ")"
             ElseIf MainForm.ToolStripMenuItem12.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem12.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(5) & ")"
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem12.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x - 1)(5) & ")"
             ElseIf MainForm.ToolStripMenuItem13.Checked = True Then
-                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem13.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x)(6) & ")"
+                DataGridView1.Rows.Item(0).Cells(1).Value = MainForm.ToolStripMenuItem13.Text & "(" & MainForm.DataSet1.Tables("Table1").Rows.Item(x - 1)(6) & ")"
             End If
         Catch ex As Exception
             If MainForm.ToolStripMenuItem11.Checked = True Then
@@ -130,7 +130,7 @@ Public Class Statistics
         Label1.Visible = False
         Label2.Visible = False
         Label1.Text = ""
-        Label1.Text = ""
+        Label2.Text = ""
 
     End Sub
 

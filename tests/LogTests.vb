@@ -56,6 +56,14 @@ Public Class LogTests
         Ui.AnswerFile(file, "Save")
         Ui.Run(Sub() Main.DataSaveToolStripMenuItem.PerformClick())
         Assert.EndsWith(",ST,+00012.50,g", IO.File.ReadAllLines(file)(1))
+        ' A row with no empty cell is written to its last column.
+        Dim full As String = "1,2026/12/15,10:00:00,ST,+00012.50,g,2,3,4,5,6,7,8"
+        IO.File.WriteAllText(file, "No.,Date,time,Header,Data,Unit,Data2,Data3,Data4,Data5,Data6,Data7,Data8" & vbCrLf & full & vbCrLf)
+        Ui.Handler("Chart1_DragDrop", Main.Chart1, New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Dim saved As String = NewFile(".csv")
+        Ui.AnswerFile(saved, "Save")
+        Ui.Run(Sub() Main.DataSaveToolStripMenuItem.PerformClick())
+        Assert.Equal(full, IO.File.ReadAllLines(saved)(1))
     End Sub
 
     <Fact>
@@ -85,7 +93,8 @@ Public Class LogJobTests
     <Fact>
     Sub AFileDroppedOnTheChartOpens()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
-        IO.File.WriteAllText(file, "No.,Date,time,Header,Data,Unit" & vbCrLf & "1,2026/12/15,10:00:00,ST,+00012.50,g" & vbCrLf & "2,2026/12/15,10:00:05,ST,+00013.75,g" & vbCrLf &
+        ' The first data line lacks its unit.
+        IO.File.WriteAllText(file, "No.,Date,time,Header,Data,Unit" & vbCrLf & "1,2026/12/15,10:00:00,ST,+00012.50" & vbCrLf & "2,2026/12/15,10:00:05,ST,+00013.75,g" & vbCrLf &
                              "Axis,4,0,180,0,100,0,30,3,2,0" & vbCrLf & "Date,2026/12/15 10:00:05" & vbCrLf & "Memo,Dropped" & vbCrLf)
         Ui.Fresh()
         Dim drop As New DataObject(DataFormats.FileDrop, {file})

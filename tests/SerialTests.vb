@@ -121,6 +121,20 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Sub TwoReadingsInOneChunkAreLoggedInTurn()
+        OnPortPair("/dev/ttyS24", Sub()
+            Ui.Run(Sub() Main.Button1.PerformClick())
+            Using peer As New IO.FileStream(PeerOf("/dev/ttyS24"), IO.FileMode.Open)
+                Dim both As Byte() = Text.Encoding.ASCII.GetBytes("ST,+00012.50  g" & vbCrLf & "ST,+00013.75  g" & vbCrLf)
+                peer.Write(both, 0, both.Length)
+            End Using
+            Ui.WaitFor(Function() Main.DataSet1.Tables("Table1").Rows.Count = 3)
+            Ui.Run(Sub() Main.Button1.PerformClick())
+            Assert.Equal({"+00012.50", "+00013.75"}, Ui.Rows().Skip(1).Select(Function(r) r(4)))
+        End Sub)
+    End Sub
+
+    <Fact>
     Sub SerialSettingsAreUsedWhenThePortOpensAndComeBackCheckedAtTheNextStart()
         Prepare(Balance.Port, False)
         Ui.Run(Sub()
@@ -204,6 +218,7 @@ Public Class ReadingTests
     <InlineData("ST,+9999999+19  g", False, "ST", "+9999999E", "+19")>
     <InlineData("OL    - E", False, "OL    ", "-E", "")>
     <InlineData("OK", False, "O", "OK", "")>
+    <InlineData("1234", False, "", "1234", "")>
     Sub AReadingIsSplitIntoHeaderDataAndUnit(ByVal reading As String, ByVal decimalComma As Boolean, ByVal header As String, ByVal data As String, ByVal unit As String)
         Dim main = Ui.Main()
         Ui.Fresh()

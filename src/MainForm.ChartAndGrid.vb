@@ -291,7 +291,7 @@ Partial Public Class MainForm
         DataGridView1.Columns(5).Width = 40
     End Sub
 
-    Private Sub Label9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemarksLabel.DoubleClick
+    Private Sub RemarksLabel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemarksLabel.DoubleClick
         OpForm.Text = "Remarks"
         OpForm.TextBox1.Text = RemarksLabel.Text
         ' Modal, so this handler returns only after OpForm closes.
@@ -371,10 +371,7 @@ Partial Public Class MainForm
         Chart1.Titles("FValue").Visible = True
         DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCellsExceptHeader
     End Sub
-    ''' <summary>
-    ''' Bound to KeyUp despite its name.
-    ''' </summary>
-    Private Sub DataGridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
+    Private Sub DataGridView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyUp
         Dim Line1 As Integer
         Dim Line2 As Integer
         Dim Lineadd As Integer
@@ -501,7 +498,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub TerminatorToolStripMenuItemCRLF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TerminatorToolStripMenuItemCRLF.Click, TerminatorToolStripMenuItemCR.Click
+    Private Sub TerminatorTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TerminatorToolStripMenuItemCRLF.Click, TerminatorToolStripMenuItemCR.Click
         Dim ItemColl As ToolStripMenuItem() = {TerminatorToolStripMenuItemCRLF, TerminatorToolStripMenuItemCR}
 
         For Each currentItem As ToolStripMenuItem In ItemColl

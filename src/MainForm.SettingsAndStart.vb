@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
     Private Property DBNull As Object
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Minor and Build are joined with no separator. Version 1.2.3 gives "Ver.1.23", followed
         ' by the Description.
         Me.Text = My.Application.Info.ProductName & " Ver." & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & My.Application.Info.Version.Build & My.Application.Info.Description
@@ -41,7 +41,7 @@ Partial Public Class MainForm
         DataGridView1.Columns(2).ReadOnly = True
     End Sub
 
-    Public Sub MyForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Public Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         'データグリッドビュー選択解除
         Me.DataGridView1.CurrentCell = Nothing
     End Sub

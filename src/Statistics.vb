@@ -6,7 +6,7 @@ Public Class Statistics
 
     Private Strprint As String
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Statistics_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ii As Integer
         Dim x As Integer
         ' Counts the decimal places of the maximum: 12.345 gives 3. With no "." in the text, the

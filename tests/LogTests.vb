@@ -74,7 +74,7 @@ Public Class LogTests
         Ui.Log("ST,+00012.50  g")
         Dim file As String = NewFile(".csv")
         Ui.Answer(Nothing, "Yes", Sub(f) Ui.AnswerFile(file, "Save"))
-        Ui.Handler("Form1_Closing", Main, New ComponentModel.CancelEventArgs())
+        Ui.Handler("MainForm_Closing", Main, New ComponentModel.CancelEventArgs())
         Assert.True(IO.File.Exists(file))
         Assert.Equal(1, CInt(WindowsApplication1.My.MySettings.Default.Line))
     End Sub
@@ -163,7 +163,7 @@ Public Class LogJobTests
         Ui.Handler("DataGridView1_CellClick", Main.DataGridView1, New DataGridViewCellEventArgs(0, 2))
         Ui.Run(Sub() Assert.True(Main.DataGridView1.Focused))
         Ui.Answer("delete", "OK")
-        Ui.Handler("DataGridView1_KeyDown", Main.DataGridView1, New KeyEventArgs(Keys.Delete))
+        Ui.Handler("DataGridView1_KeyUp", Main.DataGridView1, New KeyEventArgs(Keys.Delete))
         Assert.Equal({"No.", "3"}, Ui.Rows().Select(Function(r) r(0)))
         Ui.Run(Sub() Assert.Equal({3.0}, Main.Chart1.Series("Table1").Points.Select(Function(p) p.YValues(0))))
     End Sub

@@ -10,7 +10,7 @@ Public Class OpFormTests
     <Fact>
     Sub RemarksReachTheLabelAndTheChart()
         Ui.Fresh()
-        Edit("Remarks", "Sample A", Sub() Ui.Handler("Label9_Click", Main.RemarksLabel, EventArgs.Empty))
+        Edit("Remarks", "Sample A", Sub() Ui.Handler("RemarksLabel_DoubleClick", Main.RemarksLabel, EventArgs.Empty))
         Ui.Run(Sub()
                    Assert.Equal("Sample A", Main.RemarksLabel.Text)
                    Assert.Equal("Sample A", Main.Chart1.Titles("Remarks").Text)

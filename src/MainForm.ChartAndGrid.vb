@@ -34,9 +34,9 @@ Partial Public Class MainForm
 
             ' Rows.Count - 1 is the index of the last row, and the loop starts at 1 to skip
             ' the header row at index 0.
-            colums = DataSet1.Tables("Table1").Rows.Count - 1
+            LastRow = DataSet1.Tables("Table1").Rows.Count - 1
             '再描画
-            For i As Integer = 1 To colums
+            For i As Integer = 1 To LastRow
                 'Point(X軸の値, Y軸の値)
                 Try
                     If XAxis = 0 Then
@@ -219,9 +219,9 @@ Partial Public Class MainForm
             Else : .Series("Table1").MarkerStyle = DataVisualization.Charting.MarkerStyle.None
             End If
 
-            colums = DataSet1.Tables("Table1").Rows.Count - 1
+            LastRow = DataSet1.Tables("Table1").Rows.Count - 1
             '再描画
-            For i = 1 To colums
+            For i = 1 To LastRow
                 'Point(X軸の値, Y軸の値)
                 Try
                     ' Here XAxis is used directly as a column index, not as a time unit, and
@@ -420,14 +420,14 @@ Partial Public Class MainForm
         Public Sub New()
         End Sub
         Public Shared Function IsNumeric(ByVal stTarget As String) As Boolean
-            Dim dateTarget As Double
+            Dim numberTarget As Double
             Const style As NumberStyles = NumberStyles.Any
 
             ' NumberStyles.Any with a Nothing provider parses using the current culture. It
             ' accepts signs, thousands separators, currency symbols, exponents and
             ' parentheses, so "(1,234)" counts as numeric under a culture that groups with
             ' commas. The parsed value is discarded.
-            Return Double.TryParse(stTarget, style, Nothing, dateTarget)
+            Return Double.TryParse(stTarget, style, Nothing, numberTarget)
         End Function
         Public Shared Function IsNumeric(ByVal oTarget As Object) As Boolean
             ' A Nothing argument throws here, while DBNull gives an empty string and so False.

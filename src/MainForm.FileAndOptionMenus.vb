@@ -497,16 +497,16 @@ Partial Public Class MainForm
         formatsize = "0"
 
 
-        ' Row 0 is the header, so data rows are 1 to colums. The last row seeds both max and min.
-        colums = DataSet1.Tables("Table1").Rows.Count - 1
+        ' Row 0 is the header, so data rows are 1 to LastRow. The last row seeds both max and min.
+        LastRow = DataSet1.Tables("Table1").Rows.Count - 1
         Try
 
             If ToolStripMenuItem11.Checked = True Then '重量選定最小値検出
-                S_data = DataSet1.Tables("Table1").Rows(colums).Item(3)
+                S_data = DataSet1.Tables("Table1").Rows(LastRow).Item(3)
             ElseIf ToolStripMenuItem12.Checked = True Then
-                S_data = DataSet1.Tables("Table1").Rows(colums).Item(4)
+                S_data = DataSet1.Tables("Table1").Rows(LastRow).Item(4)
             ElseIf ToolStripMenuItem13.Checked = True Then
-                S_data = DataSet1.Tables("Table1").Rows(colums).Item(5)
+                S_data = DataSet1.Tables("Table1").Rows(LastRow).Item(5)
             End If
 
         Catch ex As Exception
@@ -528,7 +528,7 @@ Partial Public Class MainForm
             StatisticsData.MaxWeightData = Val(S_data)
             StatisticsData.MiniWeightData = Val(S_data)
 
-            For i As Integer = 1 To colums
+            For i As Integer = 1 To LastRow
 
                 If ToolStripMenuItem11.Checked = True Then '重量選定最小値検出
                     S_data = DataSet1.Tables("Table1").Rows(i).Item(3)

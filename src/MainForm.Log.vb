@@ -401,10 +401,10 @@ Partial Public Class MainForm
         ' in AutostopTextBox, e.g. 1200 ticks for 2. Val gives 0 for text without a leading
         ' number, so the stop then comes on the first checked tick. stoptime is not reset here.
         Const TimeUnit As Double = 600
-        Dim NowTime As Double
-        NowTime = Val(AutostopTextBox.Text)
+        Dim AutostopValue As Double
+        AutostopValue = Val(AutostopTextBox.Text)
         If CheckBox2.Checked Then
-            If stoptime >= TimeUnit * NowTime Then
+            If stoptime >= TimeUnit * AutostopValue Then
                 StopCom()
             Else
                 stoptime = stoptime + 1

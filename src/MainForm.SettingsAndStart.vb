@@ -412,8 +412,8 @@ Partial Public Class MainForm
         If SerialPort1.IsOpen = True Then
             ' Mod 2 keeps the counter at 0 or 1, so the icon alternates on each tick while the
             ' port is open.
-            SpareShort = (SpareShort + 1) Mod 2
-            If (SpareShort = 0) Then
+            BlinkPhase = (BlinkPhase + 1) Mod 2
+            If (BlinkPhase = 0) Then
                 Me.Icon = My.Resources.MISC131
             Else
                 Me.Icon = My.Resources.MISC151

@@ -89,7 +89,7 @@ Partial Public Class MainForm
     Private xminiNum, xmaxNum As String
     Private RepeatT As String
     Private AutoT As String
-    Private colums As Int32
+    Private LastRow As Int32
     Private startChart As Byte
 
     Private stoptime As Double
@@ -143,7 +143,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private PageSetting As New System.Drawing.Printing.PageSettings
 
-    Private SpareShort As Short
+    Private BlinkPhase As Short
 
     ''' <summary>
     ''' Every control field above is Nothing until InitializeComponent runs. Code added here must

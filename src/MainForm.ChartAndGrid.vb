@@ -251,7 +251,6 @@ Partial Public Class MainForm
     End Sub
     Private Sub DataGridView_Start()
         Dim dtrow As DataRow
-        dtrow = DataSet1.Tables("Table1").NewRow
         ' Clear empties the table before the header row is added, so calling this again still
         ' leaves a single header row.
         DataSet1.Tables("Table1").Clear()

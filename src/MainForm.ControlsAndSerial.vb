@@ -58,7 +58,6 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click 'Y軸(Buff)
-        Dim Ch As String = ""
         ' YAxis codes 3, 4 and 5 belong to the three Y menu items.
         YAxis = 3
         ToolStripMenuItem11.Checked = True
@@ -524,8 +523,7 @@ Partial Public Class MainForm
                 Me.Icon = My.Resources.MISC131
                 Timer3.Start()
             Catch ex As Exception
-                Dim rtn As Short
-                rtn = MsgBox("Can not Open !" & Chr(13) & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
+                MsgBox("Can not Open !" & Chr(13) & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
                 Button1.Text = "Start"
                 ' The port is not open here, so RsClose inside StopCom skips Close and only timers
                 ' and controls are reset.
@@ -636,8 +634,6 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub Chart_Set()
-        Dim x As Byte = 0
-        Dim y As Byte = 0
         ' Adding a second series named Table1 throws, so Chart_Set runs once per chart.
         Dim s As Series = Chart1.Series.Add("Table1")
         With s
@@ -649,7 +645,7 @@ Partial Public Class MainForm
         Chart1.Series("Table1").MarkerColor = Drawing.Color.Transparent
         ' A single point at (0,0) gives the empty chart something to draw on the fixed 0 to 100
         ' axes with steps of 20.
-        Chart1.Series("Table1").Points.AddXY(x, y)
+        Chart1.Series("Table1").Points.AddXY(0, 0)
         Chart1.ChartAreas("ChartArea1").AxisY.Interval = 20
         Chart1.ChartAreas("ChartArea1").AxisY.Maximum = 100
         Chart1.ChartAreas("ChartArea1").AxisX.Interval = 20

@@ -280,9 +280,6 @@ Partial Public Class MainForm
 
     Private Sub ExportCsv(ByVal pDt As System.Data.DataTable, ByVal FileName As String)
 
-        'データテーブル
-        Dim MyDt As System.Data.DataTable = pDt
-
         '書き込むファイルのエンコード
         Dim enc As System.Text.Encoding =
         System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -299,7 +296,7 @@ Partial Public Class MainForm
         ''行インデックス
         Dim iRow As Integer
 
-        iCol = MyDt.Columns.Count
+        iCol = pDt.Columns.Count
 
         Dim iColMax As Integer = 0
         Dim iColTo As Integer = iCol - 1
@@ -308,12 +305,12 @@ Partial Public Class MainForm
         Try
 
             '「１」は文字ヘッダ分の行数
-            For iRow = 1 To MyDt.Rows.Count - 1
+            For iRow = 1 To pDt.Rows.Count - 1
 
                 ' A row with no empty cell counts as filled to the last column.
-                For iCol = 0 To MyDt.Columns.Count
+                For iCol = 0 To pDt.Columns.Count
 
-                    If iCol = MyDt.Columns.Count OrElse IsDBNull(MyDt.Rows(iRow)(iCol)) Then '  セルにデータがないときDataGridViewのDBNullエラーを回避
+                    If iCol = pDt.Columns.Count OrElse IsDBNull(pDt.Rows(iRow)(iCol)) Then '  セルにデータがないときDataGridViewのDBNullエラーを回避
                         BufferCol = iCol
 
                         ' Both branches leave the column loop. iColMax only grows, so it ends as
@@ -335,7 +332,7 @@ Partial Public Class MainForm
         End Try
 
         Dim buf As String
-        For Each itm As DataRow In MyDt.Rows
+        For Each itm As DataRow In pDt.Rows
             ' Every row, header rows included, is written to the same width, columns 0 to iColMax
             ' − 1.
             For i = 0 To iColMax - 1
@@ -421,7 +418,6 @@ Partial Public Class MainForm
     Private Sub PrintPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPToolStripMenuItem.Click
 
         Dim pd As New Drawing.Printing.PrintDocument
-        Dim ps As New Drawing.Printing.PrinterSettings
 
         Dim ppv As New PrintPreviewDialog
 
@@ -462,7 +458,6 @@ Partial Public Class MainForm
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         ' sender られPrintDocument オブジェクトが取得できます, ev には印刷するページの情報が入っています
         ' ev には印刷するページの情報が入っています
-        Dim ps As New Drawing.Printing.PrinterSettings
         ' Printing uses size-2 markers and a black Remarks title, and both are restored after the
         ' page is drawn.
         Chart1.Series("Table1").MarkerSize = 2
@@ -474,7 +469,6 @@ Partial Public Class MainForm
     Private Sub StatisticsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatisticsToolStripMenuItem.Click
 
         Dim S_data As String
-        Dim formatButer As String
         Dim Stdw As Double
         Dim StdCheck As Double
         Dim StatisticsForm As New Statistics
@@ -549,10 +543,9 @@ Partial Public Class MainForm
 
 
                 Try
-                    formatButer = S_data.ToString
                     ' Tracks the most digits after "." across rows. A value with no "." has no
                     ' ekspData(1) and leaves format as it is.
-                    ekspData = formatButer.Split("."c)
+                    ekspData = S_data.Split("."c)
                     num = Math.Max(format, If(ekspData.Length > 1, ekspData(1).Length, 0))
 
                     If format < num Then

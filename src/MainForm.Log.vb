@@ -2,10 +2,6 @@ Imports System.IO
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Fields"
-
-#End Region
-
 #Region "Timer"
     ''' <summary>
     ''' Polls for a received reading, splits it into header, value and unit, logs one row and

@@ -11,8 +11,6 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Property DBNull As Object
-
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Minor and Build are joined with no separator. Version 1.2.3 gives "Ver.1.23", followed
         ' by the Description.

@@ -7,17 +7,7 @@ Public Class Statistics
     Private Strprint As String
 
     Private Sub Statistics_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ii As Integer
         Dim x As Integer
-        ' Counts the decimal places of the maximum: 12.345 gives 3. With no "." in the text, the
-        ' count stays 0.
-        Dim WeightNum As Double = StatisticsData.MaxWeightData
-        Dim Str_Weight As String = WeightNum.ToString
-        Dim Num As String() = Str_Weight.Split("."c)
-
-        If Num.Length > 1 Then
-            ii = Num(1).Length
-        End If
         With DataGridView1
             ' The rows below use indices 0 to 8, nine in all.
             For i As Byte = 0 To 8

@@ -523,7 +523,7 @@ Partial Public Class MainForm
                 Me.Icon = My.Resources.MISC131
                 Timer3.Start()
             Catch ex As Exception
-                MsgBox("Can not Open !" & Chr(13) & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
+                MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", MsgBoxStyle.Critical)
                 Button1.Text = "Start"
                 ' The port is not open here, so RsClose inside StopCom skips Close and only timers
                 ' and controls are reset.
@@ -627,7 +627,7 @@ Partial Public Class MainForm
             If TerminatorToolStripMenuItemCRLF.Checked = True Then
                 SerialPort1.NewLine = vbCrLf
             Else
-                SerialPort1.NewLine = Chr(13)
+                SerialPort1.NewLine = vbCr
             End If
         Catch ex As Exception
         End Try

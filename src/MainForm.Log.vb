@@ -173,9 +173,9 @@ Partial Public Class MainForm
                         stf1 = Strings.Left(stf1, lPos - 1)          'Data
                     End If
 
-                    DRow("Header") = Mid$(stf1, 1)
+                    DRow("Header") = stf1
 
-                    DRow("Data") = Mid$(stf2, 1)
+                    DRow("Data") = stf2
 
                     Dim dec_val As String = ""
                     Dim criteria1 As Boolean = False
@@ -237,9 +237,9 @@ Partial Public Class MainForm
                     End If
 
                     If StfData = True Then
-                        DRow("Data") = Mid$(stf2, 1)
+                        DRow("Data") = stf2
                     Else
-                        DRow("Data") = Mid$(dec_val, 1)
+                        DRow("Data") = dec_val
                     End If
 
                     Dim dec_val2 As String = ""
@@ -277,11 +277,11 @@ Partial Public Class MainForm
                     ' With StfData the parsed value goes to the unit column and the scanned unit
                     ' to Data2, and Data2 is made visible.
                     If StfData = True Then
-                        DRow("unit") = Mid$(dec_val, 1)
-                        DRow("Data2") = Mid$(dec_val2, 1)
+                        DRow("unit") = dec_val
+                        DRow("Data2") = dec_val2
                         DataGridView1.Columns("Data2").Visible = True
                     Else
-                        DRow("Unit") = Mid$(dec_val2, 1)
+                        DRow("Unit") = dec_val2
                     End If
                     ' If the parsed row is rejected, it is blanked except for its number and added
                     ' again, so the number still appears in the table.
